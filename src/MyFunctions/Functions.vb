@@ -10,7 +10,7 @@ Public Class Functions
         For Each ctrl As Control In root.Controls
             ClearTextBox(ctrl)
             If TypeOf ctrl Is TextBox Then
-                CType(ctrl, TextBox).Text = String.Empty
+                ctrl.Text = String.Empty
             End If
         Next
     End Sub
@@ -18,7 +18,7 @@ Public Class Functions
         For Each ctrl As Control In root.Controls
             DisableString(ctrl)
             If TypeOf ctrl Is TextBox Then
-                CType(ctrl, TextBox).Enabled = False
+                ctrl.Enabled = False
             End If
         Next
     End Function
@@ -26,7 +26,7 @@ Public Class Functions
         For Each ctrl As Control In root.Controls
             EnabledString(ctrl)
             If TypeOf ctrl Is TextBox Then
-                CType(ctrl, TextBox).Enabled = True
+                ctrl.Enabled = True
             End If
         Next
     End Function
@@ -34,7 +34,7 @@ Public Class Functions
         For Each ctrl As Control In root.Controls
             DisableButton(ctrl)
             If TypeOf ctrl Is Button Then
-                CType(ctrl, Button).Enabled = False
+                ctrl.Enabled = False
             End If
         Next
     End Function
